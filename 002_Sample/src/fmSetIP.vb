@@ -1,0 +1,81 @@
+Imports System.Windows.Forms
+
+Namespace Sample
+Public Class fmSetIP
+    Public Const ERROR_OFFSET As Integer = &H70000000
+    Public Const MaxC As Integer = 256
+    ''' <summary>
+    ''' Adapter index used by every library call here; it must be set before the form loads.
+    ''' </summary>
+    Public Index As Integer
+
+    Private Sub fmSetIP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Each output string starts as MaxC spaces, and MaxC is passed with it as its size.
+        Dim sAdapterName As String = Space(MaxC)
+        Dim res As Integer = Form1.nm.GetAdapterName(Index, sAdapterName, MaxC)
+        ' If the name lookup fails, the dialog keeps a generic title.
+        If res > ERROR_OFFSET Then
+            Me.Text = "IP Settings"
+        Else
+            Form1.TrimBuffer(sAdapterName)
+            Me.Text = sAdapterName
+        End If
+
+        Dim sIP As String = Space(MaxC)
+        Dim sMask As String = Space(MaxC)
+        Dim sGate As String = Space(MaxC)
+        Dim isDHCP As Integer
+        res = Form1.nm.GetAdapterIPInfo(Index, sIP, sMask, sGate, isDHCP, MaxC)
+        ' On failure the fields stay empty and DNS is never read.
+        If res > ERROR_OFFSET Then
+            Form1.ShowError("GetAdapterIPInfo", res)
+            Return
+        End If
+
+        edIP.Text = sIP
+        edMask.Text = sMask
+        edGate.Text = sGate
+        ' Any nonzero flag counts as DHCP enabled.
+        cbDHCP.Checked = (isDHCP <> 0)
+
+        Dim sDNS As String = Space(MaxC)
+        res = Form1.nm.GetAdapterDNS(Index, sDNS, MaxC)
+        If res > ERROR_OFFSET Then
+            Form1.ShowError("GetAdapterDNS", res)
+            Return
+        End If
+
+        Form1.TrimBuffer(sDNS)
+        edDNS.Text = sDNS
+    End Sub
+
+    Private Sub bkSet1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bkSet1.Click
+        Dim isDHCP As Integer
+        If cbDHCP.Checked Then
+            isDHCP = 1
+        Else
+            isDHCP = 0
+        End If
+
+        ' IP, mask, gateway and DHCP go in one call; DNS is applied separately.
+        Dim res As Integer = Form1.nm.SetAdapterIPInfo(Index, edIP.Text, edMask.Text, edGate.Text, isDHCP)
+        If res > ERROR_OFFSET Then
+            Form1.ShowError("SetAdapterIPInfo", res)
+        End If
+        ' The dialog closes whether or not the call failed.
+        Me.Close()
+    End Sub
+
+    Private Sub bkSet2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bkSet2.Click
+        Dim res As Integer = Form1.nm.SetAdapterDNS(Index, edDNS.Text)
+        If res > ERROR_OFFSET Then
+            Form1.ShowError("SetAdapterDNS", res)
+        End If
+        Me.Close()
+    End Sub
+
+    Private Sub bkClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bkClose.Click
+        Me.Close()
+    End Sub
+End Class
+End Namespace
