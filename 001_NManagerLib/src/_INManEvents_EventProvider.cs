@@ -40,6 +40,21 @@ namespace NManagerLib
 			// Init.
 			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)obj;
 		}
+
+		/// <summary>
+		/// Unadvises every sink helper by its cookie and releases the connection point; nothing to
+		/// do when Init never ran.
+		/// </summary>
+		public void Finalize()
+		{
+			if (m_ConnectionPoint == null)
+				return;
+			foreach (_INManEvents_SinkHelper helper in m_aEventSinkHelpers)
+				m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+			m_aEventSinkHelpers.Clear();
+			Marshal.ReleaseComObject(m_ConnectionPoint);
+			m_ConnectionPoint = null;
+		}
 		#endregion
 
 		#region IDisposable implementation

@@ -137,7 +137,7 @@ namespace Sample
                 err = nm.GetAdapterIPInfo(
                      i,
                      ref IP, ref Mask, ref Gateway,
-                     ref dhcp, MaxC);
+                     out dhcp, MaxC);
                 if (err > ERROR_OFFSET)
                 {
                     ShowError("GetAdapterIPInfo", err);
@@ -223,7 +223,7 @@ namespace Sample
                 Mask = Space(MaxC);
                 Gateway = Space(MaxC);
                 err = nm.GetAdapterIPInfo(
-                     i, ref IP, ref Mask, ref Gateway, ref dhcp, MaxC);
+                     i, ref IP, ref Mask, ref Gateway, out dhcp, MaxC);
                 if (err > ERROR_OFFSET)
                 {
                     lbIP.Text = "---";
@@ -245,7 +245,7 @@ namespace Sample
                 }
 
                 /* Adapter MAC address */
-                err = nm.GetAdapterMac(i, ref a1, ref a2, ref a3, ref a4, ref a5, ref a6);
+                err = nm.GetAdapterMac(i, out a1, out a2, out a3, out a4, out a5, out a6);
                 // A MAC read failure only shows "---" without a message box.
                 if (err > ERROR_OFFSET)
                 {

@@ -11,6 +11,10 @@ Public Class fmPing
     Public Const ERROR_PINGTIMEOUT As Integer = ERROR_OFFSET + &H6
     Public Const ERROR_PINGFAIL As Integer = ERROR_OFFSET + &H7
     Public Const ERROR_HOSTRESOLVE As Integer = ERROR_OFFSET + &H8
+    ''' <summary>
+    ''' The main window, set before each showing; held as Object, so its nm is read into an early-bound NManClass.
+    ''' </summary>
+    Public fm1 As Object
 
     Private Sub bkPing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bkPing.Click
         lbRes.Text = ""
@@ -23,7 +27,8 @@ Public Class fmPing
             MsgBox("Please specify Host!")
             Return
         End If
-        Dim res As Integer = Form1.nm.Ping(S, 3500)
+        Dim nm As NManagerLib.NManClass = fm1.nm
+        Dim res As Integer = nm.Ping(S, 3500)
 
         If res > ERROR_OFFSET Then
             If res = ERROR_PINGTIMEOUT Then
