@@ -81,7 +81,7 @@ namespace Sample.Tests
                 Ui.Select(fm, last);
                 fm.nm.DisableAdapter(last);
                 Ui.Click(fm, "bkRefresh");
-                Assert.Equal(new[] { "Disabled" }, new[] { Ui.List(fm).Items[last].SubItems[1].Text });
+                Assert.Equal("Disabled", Ui.List(fm).Items[last].SubItems[1].Text);
                 Assert.Equal(6, Ui.List(fm).Items[last].SubItems.Count);
                 Assert.Equal(last, Ui.List(fm).SelectedIndices[0]);
 
