@@ -37,7 +37,6 @@ namespace Sample.Tests
                 Assert.Equal("02:1A:2B:3C:4D:5E", Ui.Text(fm, "lbMAC"));
 
                 dlg = new fmSetMAC { Index = last, fm1 = fm };
-
                 dlg.Show();
                 Assert.Equal("02:1A:2B:3C:4D:5E", Ui.Text(dlg, "edMAC"));
                 Assert.Equal(mac, Ui.Text(dlg, "lbDefMAC"));
@@ -62,7 +61,6 @@ namespace Sample.Tests
                 Assert.Equal("Enabled", Ui.Text(fm, "lbAFir"));
 
                 dlg = new fmFirewall { Index = 0, fm1 = fm };
-
                 dlg.Show();
                 Assert.True(Check(dlg, "cbAFir"));
                 Check(dlg, "cbAFir", false);
@@ -71,7 +69,6 @@ namespace Sample.Tests
                 Assert.Equal("Disabled", Ui.Text(fm, "lbAFir"));
 
                 dlg = new fmFirewall { Index = 0, fm1 = fm };
-
                 dlg.Show();
                 Assert.False(Check(dlg, "cbWFir"));
                 Check(dlg, "cbWFir", true);
@@ -80,14 +77,12 @@ namespace Sample.Tests
                 Ui.Click(dlg, "bkSet2");
 
                 dlg = new fmFirewall { Index = 0, fm1 = fm };
-
                 dlg.Show();
                 Assert.True(Check(dlg, "cbWFir") && Check(dlg, "cbExc") && Check(dlg, "cbNotif"));
                 Check(dlg, "cbWFir", false);
                 Ui.Click(dlg, "bkSet2");
 
                 dlg = new fmFirewall { Index = 0, fm1 = fm };
-
                 dlg.Show();
                 Assert.False(Check(dlg, "cbWFir"));
             }
