@@ -37,6 +37,9 @@ Public Class fmSetIP
             Return
         End If
 
+        fm1.TrimBuffer(sIP)
+        fm1.TrimBuffer(sMask)
+        fm1.TrimBuffer(sGate)
         edIP.Text = sIP
         edMask.Text = sMask
         edGate.Text = sGate
