@@ -10,7 +10,7 @@ namespace NManagerLib
 	/// Dispatch IDs must match the type library; a call goes to the method with the matching
 	/// DispId, so never renumber or reorder these.
 	/// </summary>
-	[ComImport, Guid("D4EF689B-9AB0-40A7-B0FB-9502BC2EBA33"), TypeLibType((short) 4288)]
+	[ComImport, Guid("D4EF689B-9AB0-40A7-B0FB-9502BC2EBA33"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
 	public interface INMan
 	{
 		[DispId(1)]

@@ -10,7 +10,7 @@ namespace NManagerLib
 	/// Runtime-callable wrapper for the coclass; the CLSID in Guid is what creates the native
 	/// object, and ComSourceInterfaces names _INManEvents as its event interface.
 	/// </summary>
-	[ClassInterface(((short) 0)), ComSourceInterfaces("NManagerLib._INManEvents\0\0"), Guid("4132B6D8-8F18-4C1C-8004-5A26BA286D3C"), TypeLibType(((short) 2))]
+	[ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("NManagerLib._INManEvents\0\0"), Guid("4132B6D8-8F18-4C1C-8004-5A26BA286D3C"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[ComImport]
 	public class NManClass : INMan, NMan, _INManEvents_Event
 	{

@@ -16,12 +16,10 @@ namespace NManagerLib
 
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP;
 			// This must be the IID of _INManEvents; FindConnectionPoint looks it up by this exact
 			// value, so changing it loses the event source.
-			Guid tmpGuid = new Guid(0xAEC9E6D1, (ushort)0x7B71, (ushort)0x4C68, (byte)0x81, (byte)0xBC, (byte)0x1D, (byte)0xF1, (byte)0x39, (byte)0xD5, (byte)0x87, (byte) 0x9E);
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out pCP);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+			Guid tmpGuid = new Guid(0xAEC9E6D1, 0x7B71, 0x4C68, 0x81, 0xBC, 0x1D, 0xF1, 0x39, 0xD5, 0x87, 0x9E);
+			m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out m_ConnectionPoint);
 			// Holds the sink helpers created for subscriptions, so each one can be unadvised later
 			// by its cookie.
 			m_aEventSinkHelpers = new ArrayList();
