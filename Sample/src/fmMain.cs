@@ -38,11 +38,8 @@ namespace Sample
         /* trim spaces and null characters */
         public void TrimBuffer(ref String buf)
         {
-            char[] cs = new char[1];
-
-            cs[0] = '\0';
             buf = buf.Trim();
-            buf = buf.Trim(cs);
+            buf = buf.Trim('\0');
         }
 
         public String Hex(int d)
